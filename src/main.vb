@@ -36,9 +36,8 @@ Public Class main
         Dim fi As FileInfo = My.Computer.FileSystem.GetFileInfo("Tweak.reg")
         ' This replaces all the file's attributes, not only adding Hidden.
         fi.Attributes = FileAttributes.Hidden
-        ' The .reg file is opened with its default handler, which imports it. The path is relative
-        ' to the working directory.
-        Process.Start("Tweak.reg")
+        ' The Registry Editor imports the .reg file. The path is relative to the working directory.
+        Process.Start("regedit", "Tweak.reg")
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -104,7 +103,7 @@ Public Class main
         RegFile.Close()
         Dim fi As FileInfo = My.Computer.FileSystem.GetFileInfo("Tweak.reg")
         fi.Attributes = FileAttributes.Hidden
-        Process.Start("Tweak.reg")
+        Process.Start("regedit", "Tweak.reg")
     End Sub
 
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
