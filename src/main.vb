@@ -21,7 +21,8 @@ Public Class main
         Dim kq = bxAppt.Replace("\", "\\")
         Dim bxIcont = bxIcon.Text
         Dim kqIcon = bxIcont.Replace("\", "\\")
-        RegFile = New StreamWriter("Tweak.reg")
+        ' Regedit reads a version 5.00 file as UTF-16 with its byte order mark.
+        RegFile = New StreamWriter("Tweak.reg", False, System.Text.Encoding.Unicode)
         ' Regedit expects this header on the first line.
         RegFile.WriteLine("Windows Registry Editor Version 5.00")
         RegFile.WriteLine("[HKEY_CLASSES_ROOT\Directory\Background\shell\" & bxAddname.Text & "]")
@@ -29,7 +30,8 @@ Public Class main
         RegFile.WriteLine(lbspace.Text & "Icon" & lbspace.Text & "=" & lbspace.Text & kqIcon & lbspace.Text)
         RegFile.WriteLine(lbspace.Text & "Position" & lbspace.Text & "=" & lbspace.Text & "bottom" & lbspace.Text)
         RegFile.WriteLine("[HKEY_CLASSES_ROOT\Directory\Background\shell\" & bxAddname.Text & "\Command]")
-        RegFile.WriteLine("@=" & lbspace.Text & kq & lbspace.Text)
+        ' The command's path is quoted (\" in a .reg string), so that a space in it does not split it.
+        RegFile.WriteLine("@=" & lbspace.Text & "\" & lbspace.Text & kq & "\" & lbspace.Text & lbspace.Text)
         RegFile.WriteLine(";File Created : " & DateString & " by Tweak UI Pro")
         RegFile.WriteLine(";Email:contact@mail.example" & " - " & "Address : Sample Town. site.example")
         RegFile.Close()
@@ -90,7 +92,7 @@ Public Class main
         Dim kq = bxAppt.Replace("\", "\\")
         Dim bxIcont = bxIcon.Text
         Dim kqIcon = bxIcont.Replace("\", "\\")
-        RegFile = New StreamWriter("Tweak.reg")
+        RegFile = New StreamWriter("Tweak.reg", False, System.Text.Encoding.Unicode)
         RegFile.WriteLine("Windows Registry Editor Version 5.00")
         ' A leading minus deletes the key and its subkeys on import.
         RegFile.WriteLine("[-HKEY_CLASSES_ROOT\Directory\Background\shell\" & bxAddname.Text & "]")

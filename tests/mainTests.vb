@@ -5,7 +5,7 @@ Imports Tweak_UI
 ''' </summary>
 Public Class mainTests
     Implements IDisposable
-    Const Shell = "HKEY_CLASSES_ROOT\Directory\Background\shell\Open here"
+    Const Shell = "HKEY_CLASSES_ROOT\Directory\Background\shell\Öffnen hier"
     Private ReadOnly Registry As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName(), "registry")
     Private ReadOnly Form As New main
 
@@ -52,7 +52,7 @@ Public Class mainTests
     Private Function AddEntry() As String
         Form.bxApp.Text = "C:\Tools\open.exe"
         Form.bxIcon.Text = "C:\Tools\open.ico"
-        Form.bxAddname.Text = "Open here"
+        Form.bxAddname.Text = "Öffnen hier"
         Form.btadd.PerformClick()
         Return ReadRegistryWhenChanged("")
     End Function
@@ -84,10 +84,10 @@ Public Class mainTests
         Dim Imported = AddEntry()
         Dim Written = File.ReadAllLines("Tweak.reg")
         Assert.Equal("Windows Registry Editor Version 5.00", Written(0))
-        Assert.Contains("@=""C:\\Tools\\open.exe""", Written)
+        Assert.Contains("@=""\""C:\\Tools\\open.exe\""""", Written)
         Assert.Contains(Shell & vbTab & "Icon" & vbTab & "C:\Tools\open.ico", Imported)
         Assert.Contains(Shell & vbTab & "Position" & vbTab & "bottom", Imported)
-        Assert.Contains(Shell & "\Command" & vbTab & "@" & vbTab & "C:\Tools\open.exe", Imported)
+        Assert.Contains(Shell & "\Command" & vbTab & "@" & vbTab & """C:\Tools\open.exe""", Imported)
     End Sub
 
     <Fact>
