@@ -33,8 +33,8 @@ Partial Class main
         Me.bxIcon = New System.Windows.Forms.TextBox
         Me.bxApp = New System.Windows.Forms.TextBox
         Me.btadd = New System.Windows.Forms.Button
-        Me.SaveFile = New System.Windows.Forms.OpenFileDialog
-        Me.lbspace = New System.Windows.Forms.Label
+        Me.OpenIcon = New System.Windows.Forms.OpenFileDialog
+        Me.lbquote = New System.Windows.Forms.Label
         Me.OpenFile = New System.Windows.Forms.OpenFileDialog
         Me.GroupBox1.SuspendLayout()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -138,18 +138,18 @@ Partial Class main
         Me.btadd.Text = "Add"
         Me.btadd.UseVisualStyleBackColor = False
         '
-        'SaveFile
+        'OpenIcon
         '
-        Me.SaveFile.Filter = "Icon File (*.ico)|*.ico|Library (*.exe;*.dll)|*.exe;*.dll"
+        Me.OpenIcon.Filter = "Icon File (*.ico)|*.ico|Library (*.exe;*.dll)|*.exe;*.dll"
         '
-        'lbspace
+        'lbquote
         '
-        Me.lbspace.AutoSize = True
-        Me.lbspace.Location = New System.Drawing.Point(55, 272)
-        Me.lbspace.Name = "lbspace"
-        Me.lbspace.Size = New System.Drawing.Size(12, 13)
-        Me.lbspace.TabIndex = 2
-        Me.lbspace.Text = """"
+        Me.lbquote.AutoSize = True
+        Me.lbquote.Location = New System.Drawing.Point(55, 272)
+        Me.lbquote.Name = "lbquote"
+        Me.lbquote.Size = New System.Drawing.Size(12, 13)
+        Me.lbquote.TabIndex = 2
+        Me.lbquote.Text = """"
         '
         'OpenFile
         '
@@ -161,7 +161,7 @@ Partial Class main
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(334, 135)
         Me.Controls.Add(Me.GroupBox1)
-        Me.Controls.Add(Me.lbspace)
+        Me.Controls.Add(Me.lbquote)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
@@ -183,8 +183,8 @@ Partial Class main
     Friend WithEvents btadd As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents bxAddname As System.Windows.Forms.TextBox
-    Friend WithEvents SaveFile As System.Windows.Forms.OpenFileDialog
-    Friend WithEvents lbspace As System.Windows.Forms.Label
+    Friend WithEvents OpenIcon As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents lbquote As System.Windows.Forms.Label
     Friend WithEvents btRemove As System.Windows.Forms.Button
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents OpenFile As System.Windows.Forms.OpenFileDialog

@@ -26,12 +26,12 @@ Public Class main
         ' Regedit expects this header on the first line.
         RegFile.WriteLine("Windows Registry Editor Version 5.00")
         RegFile.WriteLine("[HKEY_CLASSES_ROOT\Directory\Background\shell\" & bxAddname.Text & "]")
-        ' lbspace.Text is a single double quote, so this writes "Icon"="C:\\...".
-        RegFile.WriteLine(lbspace.Text & "Icon" & lbspace.Text & "=" & lbspace.Text & kqIcon & lbspace.Text)
-        RegFile.WriteLine(lbspace.Text & "Position" & lbspace.Text & "=" & lbspace.Text & "bottom" & lbspace.Text)
+        ' lbquote.Text is a single double quote, so this writes "Icon"="C:\\...".
+        RegFile.WriteLine(lbquote.Text & "Icon" & lbquote.Text & "=" & lbquote.Text & kqIcon & lbquote.Text)
+        RegFile.WriteLine(lbquote.Text & "Position" & lbquote.Text & "=" & lbquote.Text & "bottom" & lbquote.Text)
         RegFile.WriteLine("[HKEY_CLASSES_ROOT\Directory\Background\shell\" & bxAddname.Text & "\Command]")
         ' The command's path is quoted (\" in a .reg string), so that a space in it does not split it.
-        RegFile.WriteLine("@=" & lbspace.Text & "\" & lbspace.Text & kq & "\" & lbspace.Text & lbspace.Text)
+        RegFile.WriteLine("@=" & lbquote.Text & "\" & lbquote.Text & kq & "\" & lbquote.Text & lbquote.Text)
         RegFile.WriteLine(";File Created : " & DateString & " by Tweak UI Pro")
         RegFile.WriteLine(";Email:contact@mail.example" & " - " & "Address : Sample Town. site.example")
         RegFile.Close()
@@ -48,8 +48,8 @@ Public Class main
     End Sub
 
     Private Sub bticon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bticon.Click
-        Dim result As DialogResult = SaveFile.ShowDialog
-        bxIcon.Text = SaveFile.FileName
+        Dim result As DialogResult = OpenIcon.ShowDialog
+        bxIcon.Text = OpenIcon.FileName
     End Sub
 
     Private Sub PicBG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -96,10 +96,10 @@ Public Class main
         RegFile.WriteLine("Windows Registry Editor Version 5.00")
         ' A leading minus deletes the key and its subkeys on import.
         RegFile.WriteLine("[-HKEY_CLASSES_ROOT\Directory\Background\shell\" & bxAddname.Text & "]")
-        RegFile.WriteLine(lbspace.Text & "Icon" & lbspace.Text & "=" & lbspace.Text & kqIcon & lbspace.Text)
-        RegFile.WriteLine(lbspace.Text & "Position" & lbspace.Text & "=" & lbspace.Text & "bottom" & lbspace.Text)
+        RegFile.WriteLine(lbquote.Text & "Icon" & lbquote.Text & "=" & lbquote.Text & kqIcon & lbquote.Text)
+        RegFile.WriteLine(lbquote.Text & "Position" & lbquote.Text & "=" & lbquote.Text & "bottom" & lbquote.Text)
         RegFile.WriteLine("[-HKEY_CLASSES_ROOT\Directory\Background\shell\" & bxAddname.Text & "\Command]")
-        RegFile.WriteLine("@=" & lbspace.Text & kq & lbspace.Text)
+        RegFile.WriteLine("@=" & lbquote.Text & kq & lbquote.Text)
         RegFile.WriteLine(";File Created : " & DateString & " by Tweak UI Pro")
         RegFile.WriteLine(";Email:contact@mail.example" & " - " & "Address : Sample Town. site.example")
         RegFile.Close()
