@@ -16,22 +16,20 @@ Public Class main
         If chkFileRegExists = True Then
             My.Computer.FileSystem.DeleteFile("Tweak.reg")
         End If
-        Dim bxAppt = bxApp.Text
         ' .reg strings need doubled backslashes: C:\Tools\a.exe becomes C:\\Tools\\a.exe.
-        Dim kq = bxAppt.Replace("\", "\\")
-        Dim bxIcont = bxIcon.Text
-        Dim kqIcon = bxIcont.Replace("\", "\\")
+        Dim AppPath = bxApp.Text.Replace("\", "\\")
+        Dim IconPath = bxIcon.Text.Replace("\", "\\")
         ' Regedit reads a version 5.00 file as UTF-16 with its byte order mark.
         RegFile = New StreamWriter("Tweak.reg", False, System.Text.Encoding.Unicode)
         ' Regedit expects this header on the first line.
         RegFile.WriteLine("Windows Registry Editor Version 5.00")
         RegFile.WriteLine("[HKEY_CLASSES_ROOT\Directory\Background\shell\" & bxAddname.Text & "]")
         ' lbquote.Text is a single double quote, so this writes "Icon"="C:\\...".
-        RegFile.WriteLine(lbquote.Text & "Icon" & lbquote.Text & "=" & lbquote.Text & kqIcon & lbquote.Text)
+        RegFile.WriteLine(lbquote.Text & "Icon" & lbquote.Text & "=" & lbquote.Text & IconPath & lbquote.Text)
         RegFile.WriteLine(lbquote.Text & "Position" & lbquote.Text & "=" & lbquote.Text & "bottom" & lbquote.Text)
         RegFile.WriteLine("[HKEY_CLASSES_ROOT\Directory\Background\shell\" & bxAddname.Text & "\Command]")
         ' The command's path is quoted (\" in a .reg string), so that a space in it does not split it.
-        RegFile.WriteLine("@=" & lbquote.Text & "\" & lbquote.Text & kq & "\" & lbquote.Text & lbquote.Text)
+        RegFile.WriteLine("@=" & lbquote.Text & "\" & lbquote.Text & AppPath & "\" & lbquote.Text & lbquote.Text)
         RegFile.WriteLine(";File Created : " & DateString & " by Tweak UI Pro")
         RegFile.WriteLine(";Email:contact@mail.example" & " - " & "Address : Sample Town. site.example")
         RegFile.Close()
@@ -88,18 +86,16 @@ Public Class main
         If chkFileRegExists = True Then
             My.Computer.FileSystem.DeleteFile("Tweak.reg")
         End If
-        Dim bxAppt = bxApp.Text
-        Dim kq = bxAppt.Replace("\", "\\")
-        Dim bxIcont = bxIcon.Text
-        Dim kqIcon = bxIcont.Replace("\", "\\")
+        Dim AppPath = bxApp.Text.Replace("\", "\\")
+        Dim IconPath = bxIcon.Text.Replace("\", "\\")
         RegFile = New StreamWriter("Tweak.reg", False, System.Text.Encoding.Unicode)
         RegFile.WriteLine("Windows Registry Editor Version 5.00")
         ' A leading minus deletes the key and its subkeys on import.
         RegFile.WriteLine("[-HKEY_CLASSES_ROOT\Directory\Background\shell\" & bxAddname.Text & "]")
-        RegFile.WriteLine(lbquote.Text & "Icon" & lbquote.Text & "=" & lbquote.Text & kqIcon & lbquote.Text)
+        RegFile.WriteLine(lbquote.Text & "Icon" & lbquote.Text & "=" & lbquote.Text & IconPath & lbquote.Text)
         RegFile.WriteLine(lbquote.Text & "Position" & lbquote.Text & "=" & lbquote.Text & "bottom" & lbquote.Text)
         RegFile.WriteLine("[-HKEY_CLASSES_ROOT\Directory\Background\shell\" & bxAddname.Text & "\Command]")
-        RegFile.WriteLine("@=" & lbquote.Text & kq & lbquote.Text)
+        RegFile.WriteLine("@=" & lbquote.Text & AppPath & lbquote.Text)
         RegFile.WriteLine(";File Created : " & DateString & " by Tweak UI Pro")
         RegFile.WriteLine(";Email:contact@mail.example" & " - " & "Address : Sample Town. site.example")
         RegFile.Close()
