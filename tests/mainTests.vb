@@ -1,4 +1,3 @@
-Imports Tweak_UI
 ''' <summary>
 ''' Runs each job of the main form as a user would, in a fresh folder, with the Registry Editor's
 ''' stand-in from stubs/ on PATH and its registry file in that folder.
